@@ -1,0 +1,1 @@
+This file answers the page's URL; the page itself is compiled into bin/App.dll.
