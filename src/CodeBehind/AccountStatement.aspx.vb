@@ -224,7 +224,11 @@ Public Class AccountStatement
             message.Subject = StatementTitle()
             message.Body = GridHtml()
             message.IsBodyHtml = True
+            ' Mono's SmtpClient takes only the server and the sender from Web.config: the delivery too.
+            Dim settings As SmtpSection = CType(ConfigurationManager.GetSection("system.net/mailSettings/smtp"), SmtpSection)
             Dim client As New SmtpClient()
+            client.DeliveryMethod = settings.DeliveryMethod
+            client.PickupDirectoryLocation = settings.SpecifiedPickupDirectory.PickupDirectoryLocation
             client.Send(message)
         End Using
         uxStatementGrid.AllowPaging = True
