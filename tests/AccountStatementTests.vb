@@ -15,6 +15,15 @@ Public Class AccountStatementTests
         Return browser
     End Function
 
+    ''' <summary>That statement saved in the format given.</summary>
+    Private Shared Function Export(ByVal format As String) As Browser
+        Dim browser As Browser = ShowStatement()
+        browser.Fields(Browser.P & "uxStatementExportFormat") = format
+        browser.PostBack("uxStatementExportFormat")
+        browser.Click("uxExport")
+        Return browser
+    End Function
+
     <Fact>
     Public Sub PageOpensWithItsControlsInOrderAndItsMarkupBalanced()
         Dim browser As New Browser("?ClientId=1")
@@ -202,28 +211,19 @@ Public Class AccountStatementTests
 
     <Fact>
     Public Sub ExportSendsTheWholeStatementAsExcelDataOrPdf()
-        Dim browser As Browser = ShowStatement()
-        browser.Fields(Browser.P & "uxStatementExportFormat") = "4"
-        browser.PostBack("uxStatementExportFormat")
-        browser.Click("uxExport")
+        Dim browser As Browser = Export("4")
         Assert.Equal("application/vnd.ms-excel", browser.Response.Content.Headers.ContentType.MediaType)
         Assert.StartsWith("<div>", browser.Html.TrimStart())
         Assert.Equal(9, Regex.Matches(browser.Html, "<tr").Count)
 
-        browser = ShowStatement()
-        browser.Fields(Browser.P & "uxStatementExportFormat") = "8"
-        browser.PostBack("uxStatementExportFormat")
-        browser.Click("uxExport")
+        browser = Export("8")
         Dim lines As String() = browser.Html.TrimEnd().Split(vbCrLf)
         Assert.Equal("Tr Date" & vbTab & "Tr No" & vbTab & "Value Date" & vbTab & "ModeOfTransaction" & vbTab & "Narration" & vbTab &
             "Cheque No" & vbTab & "Withdrawal" & vbTab & "Deposit" & vbTab & "Closing Balance", lines(0))
         Assert.Equal(9, lines.Length)
         Assert.EndsWith(vbTab & "Cash deposit" & vbTab & vbTab & vbTab & "3000.00" & vbTab & "100808.75", lines(8))
 
-        browser = ShowStatement()
-        browser.Fields(Browser.P & "uxStatementExportFormat") = "5"
-        browser.PostBack("uxStatementExportFormat")
-        browser.Click("uxExport")
+        browser = Export("5")
         Assert.Equal("application/pdf", browser.Response.Content.Headers.ContentType.MediaType)
         Assert.StartsWith("%PDF", browser.Html)
     End Sub
