@@ -231,8 +231,9 @@ Public Class AccountStatement
             client.PickupDirectoryLocation = settings.SpecifiedPickupDirectory.PickupDirectoryLocation
             client.Send(message)
         End Using
+        ' The grid pages again over the rows it already holds.
         uxStatementGrid.AllowPaging = True
-        BindStatement()
+        uxStatementGrid.DataBind()
         ShowMessage("The e-Statement was sent to " & uxClientEmailAddress.Value & ".")
     End Sub
 End Class
