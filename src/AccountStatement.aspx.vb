@@ -113,9 +113,7 @@ Namespace ASP
         End Function
 
         Public Sub __DataBinding__control6(ByVal sender As Object, ByVal e As EventArgs)
-            Dim dataItemContainer As IDataItemContainer
             Dim target As HiddenField = CType(sender, HiddenField)
-            dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             ' Me.Eval reads the data item currently being bound, which is the grid row's item
             ' during row binding. The data must have an AccountId column, or binding throws.
             target.Value = Convert.ToString(Me.Eval("AccountId"), CultureInfo.CurrentCulture)
@@ -228,9 +226,7 @@ Namespace ASP
         End Function
 
         Public Sub __DataBinding__control18(ByVal sender As Object, ByVal e As EventArgs)
-            Dim dataItemContainer As IDataItemContainer
             Dim target As HiddenField = CType(sender, HiddenField)
-            dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             ' Holds the row's Balance as text in the current culture. The data must have a Balance
             ' column, or binding throws.
             target.Value = Convert.ToString(Me.Eval("Balance"), CultureInfo.CurrentCulture)
