@@ -629,7 +629,6 @@ Namespace ASP
         Private Sub __BuildControl__control31(ByVal __ctrl As ListItemCollection)
             Dim selectItem As ListItem = __BuildControl__control32()
             __ctrl.Add(selectItem)
-            Dim septemberItem, octoberItem, novemberItem, decemberItem As ListItem
             Dim januaryItem As ListItem = __BuildControl__control33()
             __ctrl.Add(januaryItem)
             Dim februaryItem As ListItem = __BuildControl__control34()
@@ -646,13 +645,13 @@ Namespace ASP
             __ctrl.Add(julyItem)
             Dim augustItem As ListItem = __BuildControl__control40()
             __ctrl.Add(augustItem)
-            septemberItem = __BuildControl__control41()
+            Dim septemberItem As ListItem = __BuildControl__control41()
             __ctrl.Add(septemberItem)
-            octoberItem = __BuildControl__control42()
+            Dim octoberItem As ListItem = __BuildControl__control42()
             __ctrl.Add(octoberItem)
-            novemberItem = __BuildControl__control43()
+            Dim novemberItem As ListItem = __BuildControl__control43()
             __ctrl.Add(novemberItem)
-            decemberItem = __BuildControl__control44()
+            Dim decemberItem As ListItem = __BuildControl__control44()
             __ctrl.Add(decemberItem)
         End Sub
 
