@@ -1237,7 +1237,7 @@ Namespace ASP
             ' RadioCheck receives the account grid's ClientID at render time. The script therefore
             ' follows the grid's real client id instead of a hard-coded one.
             __w.Write(uxAccoutDetailsGrid.ClientID)
-            ' Writes bytes 0 to 653 of the shared string resource that was read once in New. The
+            ' Writes bytes 0 to 652 of the shared string resource that was read once in New. The
             ' second chunk below starts at 653, so the two chunks are contiguous. The offsets must
             ' stay in step with that resource.
             Me.WriteUTF8ResourceString(__w, 0, 653, True)
