@@ -118,7 +118,6 @@ Public Class AccountStatement
             toDate = Date.Today
             fromDate = toDate.AddMonths(-6)
         End If
-        ViewState("StatementAccountId") = ViewState("AccountId")
         ViewState("FromDate") = fromDate
         ViewState("ToDate") = toDate
         uxStatementGrid.PageIndex = 0
@@ -132,7 +131,7 @@ Public Class AccountStatement
     End Sub
 
     Private Function BindStatement() As DataTable
-        Dim table As DataTable = StatementData.GetStatement(ViewState("StatementAccountId"), ViewState("FromDate"), ViewState("ToDate"))
+        Dim table As DataTable = StatementData.GetStatement(ViewState("AccountId"), ViewState("FromDate"), ViewState("ToDate"))
         uxStatementGrid.DataSource = table
         uxStatementGrid.DataBind()
         Return table
